@@ -135,7 +135,7 @@ Public Class Mp3Plugin
 
        Public Sub ShowConfig() Implements Interfaces.IPlugin.ShowConfig
            ' Show is modeless, so this returns before the dialog is closed.
-           Dim frmDlg As New config
+           Dim frmDlg As New config2
            frmDlg.Show()
        End Sub
        Public Sub About() Implements Interfaces.IPlugin.About
