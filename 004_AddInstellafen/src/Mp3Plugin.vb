@@ -211,7 +211,7 @@ Public Class Mp3Plugin
            End If
 
            If My.Settings.MP3_ABR = True Then
-               ss = ss & " --abr " & My.Settings.MP3_CBRBitrate & " "
+               ss = ss & " --abr " & My.Settings.MP3_ABRBitrate & " "
            End If
 
 

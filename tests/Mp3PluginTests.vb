@@ -1,0 +1,86 @@
+Imports MySettings = AddIns.tellafen.My.MySettings
+
+Public Class Mp3PluginTests
+    Private ReadOnly plugin As New AddIns.tellafen.Mp3Plugin
+    Private ReadOnly wav As String = WriteWav("mp3-source.wav")
+    Private ReadOnly mp3 As String = IO.Path.ChangeExtension(wav, ".mp3")
+
+    Public Sub New()
+        MySettings.Default.Reset()
+        IO.File.Delete(mp3)
+    End Sub
+
+    ''' <summary>Runs processFile as the host does and returns the command that its message box shows.</summary>
+    Private Function Process() As String
+        plugin.strSourceFile = wav
+        plugin.strDestinationFile = mp3
+        Dim result As Boolean
+        Dim command As String = AnswerMessageBoxes(Sub() result = plugin.processFile()).Single()
+        Assert.True(result)
+        Return command
+    End Function
+
+    ''' <summary>Opens the config dialog as the host does, after a new start has read the saved settings.</summary>
+    Private Function ShowConfig() As AddIns.tellafen.config2
+        MySettings.Default.Reload()
+        plugin.ShowConfig()
+        Return OpenForm(Of AddIns.tellafen.config2)()
+    End Function
+
+    <Fact>
+    Public Sub ProcessFile_ShowsTheCommandAndEncodesTheWavToMp3()
+        Assert.Contains("Encoder\lame.exe  -m j  -v -b 192 -V 4  -o --priority 2  """ & wav & """ """ & mp3 & """", Process())
+        Assert.Equal(3, CType(TagLib.File.Create(mp3).Properties.Codecs.Single(), TagLib.Mpeg.AudioHeader).AudioLayer)
+    End Sub
+
+    <Fact>
+    Public Sub Config_SaveKeepsTheOptionsForTheNextProcess_CancelKeepsNothing()
+        Dim dlg As AddIns.tellafen.config2 = ShowConfig()
+        Assert.Equal("Normal", dlg.cmbPriority.Text)
+        Assert.True(dlg.chkNonOriginal.Checked)
+        Assert.False(dlg.chkISO.Checked)
+        dlg.cmbPriority.SelectedIndex = 4
+        For Each box As CheckBox In {dlg.chkISO, dlg.chkCopyright, dlg.chkBitReservoir, dlg.chkEmphasis, dlg.chkErrorProtection}
+            box.Checked = True
+        Next
+        dlg.btnSave.PerformClick()
+        Dim saved As String = " -o --strictly-enforce-ISO -c --nores -e 5 -p --priority 4  """
+        Assert.Contains(saved, Process())
+
+        dlg = ShowConfig()
+        Assert.Equal("Highest", dlg.cmbPriority.Text)
+        Assert.True(dlg.chkEmphasis.Checked)
+        dlg.cmbPriority.SelectedIndex = 0
+        dlg.chkEmphasis.Checked = False
+        dlg.chkNonOriginal.Checked = False
+        dlg.btnCancel.PerformClick()
+        Assert.Contains(saved, Process())
+        dlg = ShowConfig()
+        Assert.Equal("Highest", dlg.cmbPriority.Text)
+        Assert.True(dlg.chkEmphasis.Checked)
+        dlg.Close()
+    End Sub
+
+    <Theory>
+    <InlineData(0, " -m m ")>
+    <InlineData(1, " -m s ")>
+    <InlineData(2, " -m j ")>
+    <InlineData(3, " -m f ")>
+    <InlineData(4, "")>
+    Public Sub CommandLine_HasTheChannelModeOfTheSettings(ByVal channels As Integer, ByVal mode As String)
+        MySettings.Default.MP3_Channels = channels
+        Assert.Contains("lame.exe " & mode & " -v -b 192 -V 4 ", Process())
+    End Sub
+
+    <Fact>
+    Public Sub CommandLine_GivesEachRateModeItsOwnBitrate()
+        With MySettings.Default
+            .MP3_VBR = False
+            .MP3_CBR = True
+            .MP3_ABR = True
+            .MP3_CBRBitrate = 256
+            .MP3_ABRBitrate = 96
+        End With
+        Assert.Contains("lame.exe  -m j  -b 256 -q 5 --cbr  --abr 96  -o ", Process())
+    End Sub
+End Class
