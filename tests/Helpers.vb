@@ -19,6 +19,14 @@ Friend Module Helpers
         Return path
     End Function
 
+    ''' <summary>Runs a program of Debian's to its end.</summary>
+    Sub Run(ByVal program As String, ByVal arguments As String)
+        Using p As Diagnostics.Process = Diagnostics.Process.Start(New ProcessStartInfo(program, arguments) With {.UseShellExecute = False})
+            p.WaitForExit()
+            Assert.Equal(0, p.ExitCode)
+        End Using
+    End Sub
+
     ''' <summary>Runs action and answers each message box that it opens as a user would, with a click on
     ''' the box's first button; returns the texts of the boxes.</summary>
     Function AnswerMessageBoxes(ByVal action As Action) As List(Of String)
@@ -36,6 +44,14 @@ Friend Module Helpers
         End Using
         Return texts
     End Function
+
+    ''' <summary>Saves every setting at its default, as on a first start.</summary>
+    Sub SaveDefaults(ByVal settings As Configuration.ApplicationSettingsBase)
+        For Each p As Configuration.SettingsProperty In settings.Properties
+            settings(p.Name) = Convert.ChangeType(p.DefaultValue, p.PropertyType)
+        Next
+        settings.Save()
+    End Sub
 
     ''' <summary>The one open window of type T, as the add-in left it.</summary>
     Function OpenForm(Of T As Form)() As T

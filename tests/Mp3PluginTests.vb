@@ -6,7 +6,7 @@ Public Class Mp3PluginTests
     Private ReadOnly mp3 As String = IO.Path.ChangeExtension(wav, ".mp3")
 
     Public Sub New()
-        MySettings.Default.Reset()
+        SaveDefaults(MySettings.Default)
         IO.File.Delete(mp3)
     End Sub
 
