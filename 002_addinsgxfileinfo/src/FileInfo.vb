@@ -206,7 +206,7 @@ Public Class FileInfo
                 Case 7
                     itm = New ListViewItem
                     itm.Text = "Stream Version:"
-                    itm.SubItems.Add(AudioGenie.MPEGGetEmphasis.ToString)
+                    itm.SubItems.Add(AudioGenie.MPPGetStreamVersion.ToString)
                     lvInfo.Items.Add(itm)
                     itm = New ListViewItem
                     itm.Text = "Frames:"
