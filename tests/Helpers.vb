@@ -1,19 +1,17 @@
 Friend Module Helpers
-    ''' <summary>Writes a PCM WAV file of a sine tone and returns its path.</summary>
-    Function WriteWav(ByVal name As String, Optional ByVal channels As Short = 2, Optional ByVal bits As Short = 16,
-                      Optional ByVal rate As Integer = 44100, Optional ByVal frames As Integer = 22050) As String
+    ''' <summary>Writes half a second of a sine tone as a 16-bit stereo PCM WAV file at 44.1 kHz and
+    ''' returns its path.</summary>
+    Function WriteWav(ByVal name As String) As String
         Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), "addins-tests", name)
         IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(path))
-        Dim blockAlign As Short = CShort(channels * bits \ 8)
+        Const frames As Integer = 22050
         Using w As New IO.BinaryWriter(IO.File.Create(path))
-            w.Write("RIFF".ToCharArray()) : w.Write(36 + frames * blockAlign) : w.Write("WAVEfmt ".ToCharArray())
-            w.Write(16) : w.Write(CShort(1)) : w.Write(channels) : w.Write(rate) : w.Write(rate * blockAlign)
-            w.Write(blockAlign) : w.Write(bits) : w.Write("data".ToCharArray()) : w.Write(frames * blockAlign)
+            w.Write("RIFF".ToCharArray()) : w.Write(36 + frames * 4) : w.Write("WAVEfmt ".ToCharArray())
+            w.Write(16) : w.Write(CShort(1)) : w.Write(CShort(2)) : w.Write(44100) : w.Write(44100 * 4)
+            w.Write(CShort(4)) : w.Write(CShort(16)) : w.Write("data".ToCharArray()) : w.Write(frames * 4)
             For i As Integer = 0 To frames - 1
-                Dim v As Double = Math.Sin(2 * Math.PI * 440 * i / rate) * 0.5
-                For c As Integer = 1 To channels
-                    If bits = 8 Then w.Write(CByte(128 + v * 127)) Else w.Write(CShort(v * 32767))
-                Next
+                Dim sample As Short = CShort(Math.Sin(2 * Math.PI * 440 * i / 44100) * 16000)
+                w.Write(sample) : w.Write(sample)
             Next
         End Using
         Return path

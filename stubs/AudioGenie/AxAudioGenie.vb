@@ -206,9 +206,12 @@ Public Class AxAudioGenie
         Return MonkeyHeader().Mid(12, 4).ToUInt(False)
     End Function
 
-    ''' <summary>The peak level; headers of version 3.98 and later store none, which reads 0.</summary>
-    Public Function MONKEYGetPeak() As Integer
-        Return 0
+    ''' <summary>The peak level, which only headers older than version 3.98 store (behind format
+    ''' flag 4); 0 where the file holds none.</summary>
+    Public Function MONKEYGetPeak() As Long
+        Dim header As TagLib.ByteVector = Bytes(Find("MAC "), 36)
+        If header.Mid(4, 2).ToUShort(False) >= 3980 OrElse (header(8) And 4) = 0 Then Return 0
+        Return header.Mid(32, 4).ToUInt(False)
     End Function
 
     Public Function MONKEYGetSamples() As Long
