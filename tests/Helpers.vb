@@ -51,6 +51,14 @@ Friend Module Helpers
         settings.Save()
     End Sub
 
+    ''' <summary>Opens the add-in's config dialog as the host does, after a new start has read the
+    ''' saved settings, and returns the dialog.</summary>
+    Function ShowConfig(Of T As Form)(ByVal plugin As AddIns.Interfaces.IPlugin, ByVal settings As Configuration.ApplicationSettingsBase) As T
+        settings.Reload()
+        plugin.ShowConfig()
+        Return OpenForm(Of T)()
+    End Function
+
     ''' <summary>The one open window of type T, as the add-in left it.</summary>
     Function OpenForm(Of T As Form)() As T
         Return Application.OpenForms.OfType(Of T)().Single()

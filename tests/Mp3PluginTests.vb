@@ -20,13 +20,6 @@ Public Class Mp3PluginTests
         Return command
     End Function
 
-    ''' <summary>Opens the config dialog as the host does, after a new start has read the saved settings.</summary>
-    Private Function ShowConfig() As AddIns.tellafen.config2
-        MySettings.Default.Reload()
-        plugin.ShowConfig()
-        Return OpenForm(Of AddIns.tellafen.config2)()
-    End Function
-
     <Fact>
     Public Sub ProcessFile_ShowsTheCommandAndEncodesTheWavToMp3()
         Assert.Contains("Encoder\lame.exe  -m j  -v -b 192 -V 4  -o --priority 2  """ & wav & """ """ & mp3 & """", Process())
@@ -35,7 +28,7 @@ Public Class Mp3PluginTests
 
     <Fact>
     Public Sub Config_SaveKeepsTheOptionsForTheNextProcess_CancelKeepsNothing()
-        Dim dlg As AddIns.tellafen.config2 = ShowConfig()
+        Dim dlg As AddIns.tellafen.config2 = ShowConfig(Of AddIns.tellafen.config2)(plugin, MySettings.Default)
         Assert.Equal("Normal", dlg.cmbPriority.Text)
         Assert.True(dlg.chkNonOriginal.Checked)
         Assert.False(dlg.chkISO.Checked)
@@ -47,7 +40,7 @@ Public Class Mp3PluginTests
         Dim saved As String = " -o --strictly-enforce-ISO -c --nores -e 5 -p --priority 4  """
         Assert.Contains(saved, Process())
 
-        dlg = ShowConfig()
+        dlg = ShowConfig(Of AddIns.tellafen.config2)(plugin, MySettings.Default)
         Assert.Equal("Highest", dlg.cmbPriority.Text)
         Assert.True(dlg.chkEmphasis.Checked)
         dlg.cmbPriority.SelectedIndex = 0
@@ -55,7 +48,7 @@ Public Class Mp3PluginTests
         dlg.chkNonOriginal.Checked = False
         dlg.btnCancel.PerformClick()
         Assert.Contains(saved, Process())
-        dlg = ShowConfig()
+        dlg = ShowConfig(Of AddIns.tellafen.config2)(plugin, MySettings.Default)
         Assert.Equal("Highest", dlg.cmbPriority.Text)
         Assert.True(dlg.chkEmphasis.Checked)
         dlg.Close()

@@ -13,13 +13,6 @@ Public Class WvPluginTests
         plugin.strDestinationFile = wv
     End Sub
 
-    ''' <summary>Opens the config dialog as the host does, after a new start has read the saved settings.</summary>
-    Private Function ShowConfig() As addins.gx_wv.config
-        MySettings.Default.Reload()
-        plugin.ShowConfig()
-        Return OpenForm(Of addins.gx_wv.config)()
-    End Function
-
     <Fact>
     Public Sub ProcessFile_EncodesTheWavLosslessly()
         Assert.True(plugin.processFile())
@@ -31,7 +24,7 @@ Public Class WvPluginTests
 
     <Fact>
     Public Sub Config_SaveKeepsHybridWithCorrectionFileForTheNextProcess_CancelKeepsNothing()
-        Dim dlg As addins.gx_wv.config = ShowConfig()
+        Dim dlg As addins.gx_wv.config = ShowConfig(Of addins.gx_wv.config)(plugin, MySettings.Default)
         Assert.False(dlg.chkWVEnableHybridCompression.Checked)
         Assert.Equal(320, dlg.sldrWVHybridCompression.Value)
         dlg.chkWVEnableHybridCompression.Checked = True
@@ -43,13 +36,13 @@ Public Class WvPluginTests
         Assert.True(plugin.processFile())
         Assert.True(New IO.FileInfo(wv & "c").Length > 0)
 
-        dlg = ShowConfig()
+        dlg = ShowConfig(Of addins.gx_wv.config)(plugin, MySettings.Default)
         Assert.True(dlg.chkWVCreateCorrectionFile.Checked)
         Assert.Equal(256, dlg.sldrWVHybridCompression.Value)
         dlg.chkWVCreateCorrectionFile.Checked = False
         dlg.sldrWVHybridCompression.Value = 9600
         dlg.btnCancel.PerformClick()
-        dlg = ShowConfig()
+        dlg = ShowConfig(Of addins.gx_wv.config)(plugin, MySettings.Default)
         Assert.True(dlg.chkWVCreateCorrectionFile.Checked)
         Assert.Equal(256, dlg.sldrWVHybridCompression.Value)
         dlg.Close()
