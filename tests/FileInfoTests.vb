@@ -55,6 +55,8 @@ Public Class FileInfoTests
     Public Sub ConfigAndAbout_ShowTheirMessageBoxes()
         Dim plugin As New addins.gx_fileinfo.AudioInfoPlugin
         Assert.Equal("No config possible.", AnswerMessageBoxes(AddressOf plugin.ShowConfig).Single())
-        Assert.StartsWith("PelraVex Transcoder Audio File Info Plugin", AnswerMessageBoxes(AddressOf plugin.About).Single())
+        Dim about As String = AnswerMessageBoxes(AddressOf plugin.About).Single()
+        Assert.Contains("Audio File Info Plugin", about)
+        Assert.Contains("All rights reserved", about)
     End Sub
 End Class

@@ -27,10 +27,12 @@ Public Class WvPluginTests
         Dim dlg As addins.gx_wv.config = ShowConfig(Of addins.gx_wv.config)(plugin, MySettings.Default)
         Assert.False(dlg.chkWVEnableHybridCompression.Checked)
         Assert.Equal(320, dlg.sldrWVHybridCompression.Value)
+        Assert.Equal("320", dlg.lblkbps.Text)
         dlg.chkWVEnableHybridCompression.Checked = True
         dlg.chkWVCreateCorrectionFile.Checked = True
         dlg.chkWVRinInLowPriority.Checked = True
         dlg.sldrWVHybridCompression.Value = 256
+        Assert.Equal("256", dlg.lblkbps.Text)
         dlg.btnOK.PerformClick()
         MySettings.Default.Reload()
         Assert.True(plugin.processFile())
@@ -39,6 +41,7 @@ Public Class WvPluginTests
         dlg = ShowConfig(Of addins.gx_wv.config)(plugin, MySettings.Default)
         Assert.True(dlg.chkWVCreateCorrectionFile.Checked)
         Assert.Equal(256, dlg.sldrWVHybridCompression.Value)
+        Assert.Equal("256", dlg.lblkbps.Text)
         dlg.chkWVCreateCorrectionFile.Checked = False
         dlg.sldrWVHybridCompression.Value = 9600
         dlg.btnCancel.PerformClick()

@@ -17,6 +17,10 @@ Public Class config
         chkWVRinInLowPriority.Checked = My.Settings.WVRunAtLowPriority
     End Sub
 
+    Private Sub sldrWVHybridCompression_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sldrWVHybridCompression.ValueChanged, MyBase.Load
+        lblkbps.Text = sldrWVHybridCompression.Value
+    End Sub
+
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
         My.Settings.WVEnableHybridCompression = chkWVEnableHybridCompression.Checked
         My.Settings.WVKbps = sldrWVHybridCompression.Value
