@@ -66,7 +66,7 @@ Public Class WvPlugin
         If My.Settings.WVRunAtLowPriority Then options = options & "-l "
         ' WavPack takes every plain argument as a file to encode, so the destination follows -o. Wait
         ' is True and the timeout is -1, so this blocks until the hidden encoder exits.
-        Shell(My.Application.Info.DirectoryPath & "\Encoder\wavpack.exe" & options & """" & strSourceFile & """ -o """ & strDestinationFile & """", AppWinStyle.Hide, True, -1)
+        Shell("""" & My.Application.Info.DirectoryPath & "\Encoder\wavpack.exe""" & options & """" & strSourceFile & """ -o """ & strDestinationFile & """", AppWinStyle.Hide, True, -1)
         Return True
     End Function
 

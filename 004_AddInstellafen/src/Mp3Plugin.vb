@@ -81,8 +81,7 @@ Public Class Mp3Plugin
            path = My.Application.Info.DirectoryPath
            ' Each part starts and ends with a space, so the parts can be joined directly.
            ' Repeated spaces are harmless to the argument parser.
-           path = path & "\Encoder\lame.exe " & CreateMP3Rule() & MoreOptions() & " " & QuoteArgument(sFile) & " " & QuoteArgument(dFile)
-           MsgBox(path, MsgBoxStyle.OkOnly, Nothing)
+           path = QuoteArgument(path & "\Encoder\lame.exe") & " " & CreateMP3Rule() & MoreOptions() & " " & QuoteArgument(sFile) & " " & QuoteArgument(dFile)
            ' Wait is True and the timeout is -1, so this blocks until the hidden encoder exits.
            Shell(path, AppWinStyle.Hide, True, -1)
            b = True
