@@ -11,35 +11,23 @@ Public Class Mp3Plugin
        Private dFile As String
 
        Public Function HideMainWindow() As Boolean Implements Interfaces.IPlugin.HideMainWindow
-           Dim b As Boolean
-           b = False
-           Return b
+           Return False
        End Function
 
        Public Function ShowInContextMenu() As Boolean Implements Interfaces.IPlugin.ShowInContextMenu
-           Dim b As Boolean
-           b = False
-           Return b
+           Return False
        End Function
        Public Function ContextMenuString() As String Implements Interfaces.IPlugin.ContextMenuString
-           Dim s As String
-           s = ""
-           Return s
+           Return ""
        End Function
        Public Function ProcessType() As Integer Implements Interfaces.IPlugin.ProcessType
-           Dim i As Integer
-           i = 0
-           Return i
+           Return 0
        End Function
        Public Function ProcessFileTypeSupport() As String Implements Interfaces.IPlugin.ProcessFileTypeSupport
-           Dim s As String
-           s = ""
-           Return s
+           Return ""
        End Function
        Public Function ProcessFileType() As String Implements Interfaces.IPlugin.ProcessFileType
-           Dim s As String
-           s = ""
-           Return s
+           Return ""
        End Function
 
        Public Sub Initialize(ByVal Host As Interfaces.IHost) Implements Interfaces.IPlugin.Initialize
@@ -48,9 +36,7 @@ Public Class Mp3Plugin
            BassNet.Registration("registrant@vendor.example", "YOUR_BASS_REGISTRATION_KEY")
        End Sub
        Public Function TypeOfAddIn() As String Implements Interfaces.IPlugin.TypeOfAddIn
-           Dim t As String
-           t = "format"
-           Return t
+           Return "format"
        End Function
        Public ReadOnly Property Name() As String Implements Interfaces.IPlugin.Name
            Get
@@ -76,7 +62,6 @@ Public Class Mp3Plugin
        End Property
        Public Function processFile() As Boolean Implements Interfaces.IPlugin.processFile
            Dim path As String
-           Dim b As Boolean
            ' Den Pfad der exe ermitteln
            path = My.Application.Info.DirectoryPath
            ' Each part starts and ends with a space, so the parts can be joined directly.
@@ -84,45 +69,41 @@ Public Class Mp3Plugin
            path = QuoteArgument(path & "\Encoder\lame.exe") & " " & CreateMP3Rule() & MoreOptions() & " " & QuoteArgument(sFile) & " " & QuoteArgument(dFile)
            ' Wait is True and the timeout is -1, so this blocks until the hidden encoder exits.
            Shell(path, AppWinStyle.Hide, True, -1)
-           b = True
-           Return b
+           Return True
        End Function
 
        Public Function MoreOptions() As String
            Dim mpo As String
-           Dim a As String
 
-           mpo = ""
-           a = " "
+           mpo = " "
 
            If My.Settings.NonOriginal = True Then
-               a = a & "-o "
+               mpo = mpo & "-o "
            End If
 
            If My.Settings.ISO = True Then
-               a = a & "--strictly-enforce-ISO "
+               mpo = mpo & "--strictly-enforce-ISO "
            End If
 
            If My.Settings.Copyright = True Then
-               a = a & "-c "
+               mpo = mpo & "-c "
            End If
 
            ' When BitReservoir is set, --nores is passed, which turns off LAME's bit reservoir.
            If My.Settings.BitReservoir = True Then
-               a = a & "--nores "
+               mpo = mpo & "--nores "
            End If
 
            If My.Settings.Emphasis = True Then
-               a = a & "-e 5 "
+               mpo = mpo & "-e 5 "
            End If
 
            If My.Settings.ErrorProtection = True Then
-               a = a & "-p "
+               mpo = mpo & "-p "
            End If
 
            ' The priority option is always appended, even when no other option is set.
-           a = a & "--priority " & My.Settings.Priority & " "
-           mpo = a
+           mpo = mpo & "--priority " & My.Settings.Priority & " "
 
            Return mpo
        End Function
@@ -183,38 +164,38 @@ Public Class Mp3Plugin
        End Function
 
        Private Function CreateMP3Rule() As String
-           Dim ss As String
-           ss = ""
+           Dim rule As String
+           rule = ""
 
            ' Values 0 to 3 select mono, stereo, joint stereo or forced joint stereo. Any other
            ' value adds no -m option.
            Select Case My.Settings.MP3_Channels
                Case 0
-                   ss = ss & " -m m "
+                   rule = rule & " -m m "
                Case 1
-                   ss = ss & " -m s "
+                   rule = rule & " -m s "
                Case 2
-                   ss = ss & " -m j "
+                   rule = rule & " -m j "
                Case 3
-                   ss = ss & " -m f "
+                   rule = rule & " -m f "
            End Select
 
            ' The VBR, CBR and ABR settings are checked separately, so each one that is set adds
            ' its own options.
            If My.Settings.MP3_VBR = True Then
-               ss = ss & " -v -b " & My.Settings.MP3_VBRBitrate & " -V " & My.Settings.MP3_VBRQuality & " "
+               rule = rule & " -v -b " & My.Settings.MP3_VBRBitrate & " -V " & My.Settings.MP3_VBRQuality & " "
            End If
 
            If My.Settings.MP3_CBR = True Then
-               ss = ss & " -b " & My.Settings.MP3_CBRBitrate & " -q " & My.Settings.MP3_CBRQuality & " --cbr "
+               rule = rule & " -b " & My.Settings.MP3_CBRBitrate & " -q " & My.Settings.MP3_CBRQuality & " --cbr "
            End If
 
            If My.Settings.MP3_ABR = True Then
-               ss = ss & " --abr " & My.Settings.MP3_ABRBitrate & " "
+               rule = rule & " --abr " & My.Settings.MP3_ABRBitrate & " "
            End If
 
 
-           Return ss
+           Return rule
        End Function
 
 End Class
