@@ -71,13 +71,10 @@ Public Class AudioInfoPlugin
     ''' constructor throw. The function has no Return, so the host always receives False.
     ''' </summary>
     Public Function processFile() As Boolean Implements AddIns.Interfaces.IPlugin.processFile
-        Dim strFileExt As String = ""
         ' The name is fully qualified because this namespace declares its own FileInfo form, and
         ' an unqualified FileInfo would resolve to that form.
         Dim fInfo As System.IO.FileInfo
-        Dim strFilename As String
         fInfo = New System.IO.FileInfo(strSourceFile)
-        strFilename = LCase(fInfo.Extension)
         Dim fWin As New addins.gx_fileinfo.FileInfo
         ' Show must come before ReadFile. It raises Load and creates the ActiveX control that
         ' ReadFile calls into. Show does not block, so this method returns while the window stays

@@ -22,8 +22,7 @@ Public Class FileInfo
     ''' appear in insertion order because the list has no sorting.
     ''' </summary>
     Public Sub ReadFile(ByVal strFilename As String)
-        ' This first instance is never added, since every branch replaces it before use.
-        Dim itm As New ListViewItem
+        Dim itm As ListViewItem
         With AudioGenie
             ' The branch depends on the format code that AUDIOAnalyzeFile returns. Any code
             ' without a Case here, 8 included, adds no rows and leaves only the filename label.
