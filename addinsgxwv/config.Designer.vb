@@ -26,7 +26,7 @@ Partial Class config
         Me.btnOK = New System.Windows.Forms.Button
         Me.btnCancel = New System.Windows.Forms.Button
         Me.GroupBox1 = New System.Windows.Forms.GroupBox
-        Me.chkWVRinInLowPriority = New System.Windows.Forms.CheckBox
+        Me.chkWVRunInLowPriority = New System.Windows.Forms.CheckBox
         Me.chkWVFastMode = New System.Windows.Forms.CheckBox
         Me.GroupBox10 = New System.Windows.Forms.GroupBox
         Me.chkWVMaximumHybridCompression = New System.Windows.Forms.CheckBox
@@ -67,7 +67,7 @@ Partial Class config
         '
         'GroupBox1
         '
-        Me.GroupBox1.Controls.Add(Me.chkWVRinInLowPriority)
+        Me.GroupBox1.Controls.Add(Me.chkWVRunInLowPriority)
         Me.GroupBox1.Controls.Add(Me.chkWVFastMode)
         Me.GroupBox1.Controls.Add(Me.GroupBox10)
         Me.GroupBox1.Location = New System.Drawing.Point(2, 95)
@@ -77,15 +77,15 @@ Partial Class config
         Me.GroupBox1.TabStop = False
         Me.GroupBox1.Text = "Config"
         '
-        'chkWVRinInLowPriority
+        'chkWVRunInLowPriority
         '
-        Me.chkWVRinInLowPriority.AutoSize = True
-        Me.chkWVRinInLowPriority.Location = New System.Drawing.Point(19, 191)
-        Me.chkWVRinInLowPriority.Name = "chkWVRinInLowPriority"
-        Me.chkWVRinInLowPriority.Size = New System.Drawing.Size(286, 17)
-        Me.chkWVRinInLowPriority.TabIndex = 7
-        Me.chkWVRinInLowPriority.Text = "Run In Low Priority (much slower but lower CPU usage)"
-        Me.chkWVRinInLowPriority.UseVisualStyleBackColor = True
+        Me.chkWVRunInLowPriority.AutoSize = True
+        Me.chkWVRunInLowPriority.Location = New System.Drawing.Point(19, 191)
+        Me.chkWVRunInLowPriority.Name = "chkWVRunInLowPriority"
+        Me.chkWVRunInLowPriority.Size = New System.Drawing.Size(286, 17)
+        Me.chkWVRunInLowPriority.TabIndex = 7
+        Me.chkWVRunInLowPriority.Text = "Run In Low Priority (much slower but lower CPU usage)"
+        Me.chkWVRunInLowPriority.UseVisualStyleBackColor = True
         '
         'chkWVFastMode
         '
@@ -262,6 +262,6 @@ Partial Class config
     Friend WithEvents Label18 As System.Windows.Forms.Label
     Friend WithEvents sldrWVHybridCompression As System.Windows.Forms.TrackBar
     Friend WithEvents chkWVEnableHybridCompression As System.Windows.Forms.CheckBox
-    Friend WithEvents chkWVRinInLowPriority As System.Windows.Forms.CheckBox
+    Friend WithEvents chkWVRunInLowPriority As System.Windows.Forms.CheckBox
     Friend WithEvents chkWVFastMode As System.Windows.Forms.CheckBox
 End Class

@@ -30,7 +30,7 @@ Public Class WvPluginTests
         Assert.Equal("320", dlg.lblkbps.Text)
         dlg.chkWVEnableHybridCompression.Checked = True
         dlg.chkWVCreateCorrectionFile.Checked = True
-        dlg.chkWVRinInLowPriority.Checked = True
+        dlg.chkWVRunInLowPriority.Checked = True
         dlg.sldrWVHybridCompression.Value = 256
         Assert.Equal("256", dlg.lblkbps.Text)
         dlg.btnOK.PerformClick()
